@@ -1,0 +1,129 @@
+Imports System.Reflection
+
+' Base of the tests: each runs in a new temporary folder as the current directory (where the
+' program writes FileReplacer.xml), with the program's registry keys put back afterwards and
+' the trial started fresh, and with every message box answered by a timer.
+Public MustInherit Class TestSupport
+
+    Protected Const SettingsKey As String = "Software\Bravivex\FileReplacer"
+    Protected Const TrialKey As String = "Software\DemoWare"
+    Protected Const TrialValue As String = "YOUR_ENCRYPTION_KEY"
+
+    Protected Work As String
+    Protected Messages As List(Of String)
+    Private mAnswers As Queue(Of String)
+    Private WithEvents mTimer As Timer
+    Private mSaved As New Dictionary(Of RegistryKey, Dictionary(Of String, Object))
+    Private mPreviousDirectory As String
+
+    <SetUp()> _
+    Public Sub SetUpWork()
+        For Each oRoot As RegistryKey In New RegistryKey() {Registry.LocalMachine, Registry.CurrentUser}
+            mSaved(oRoot) = ReadValues(oRoot, IIf(oRoot Is Registry.LocalMachine, SettingsKey, TrialKey))
+        Next
+        Registry.LocalMachine.DeleteSubKeyTree(SettingsKey, False)
+        SetTrialStart(DateTime.Today)
+        Work = Path.Combine(Path.GetTempPath(), "FileReplacerTest" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Work)
+        mPreviousDirectory = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Work
+        Messages = New List(Of String)
+        mAnswers = New Queue(Of String)
+        mTimer = New Timer
+        mTimer.Interval = 20
+        mTimer.Start()
+    End Sub
+
+    <TearDown()> _
+    Public Sub TearDownWork()
+        mTimer.Dispose()
+        For Each oForm As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+            oForm.Dispose()
+        Next
+        For Each oRoot As RegistryKey In mSaved.Keys
+            Dim sKey As String = IIf(oRoot Is Registry.LocalMachine, SettingsKey, TrialKey)
+            oRoot.DeleteSubKeyTree(sKey, False)
+            If mSaved(oRoot) IsNot Nothing Then
+                Dim oKey As RegistryKey = oRoot.CreateSubKey(sKey)
+                For Each oValue As KeyValuePair(Of String, Object) In mSaved(oRoot)
+                    oKey.SetValue(oValue.Key, oValue.Value)
+                Next
+                oKey.Close()
+            End If
+        Next
+        Environment.CurrentDirectory = mPreviousDirectory
+        Directory.Delete(Work, True)
+    End Sub
+
+    Protected Shared Function ReadValues(ByVal p_oRoot As RegistryKey, ByVal p_sKey As String) As Dictionary(Of String, Object)
+        Dim oKey As RegistryKey = p_oRoot.OpenSubKey(p_sKey)
+        If oKey Is Nothing Then Return Nothing
+        Dim oValues As New Dictionary(Of String, Object)
+        For Each sName As String In oKey.GetValueNames()
+            oValues(sName) = oKey.GetValue(sName)
+        Next
+        oKey.Close()
+        Return oValues
+    End Function
+
+    ' The test's own call: records the trial's first use on the given day.
+    Protected Shared Sub SetTrialStart(ByVal p_dDay As DateTime)
+        Dim oKey As RegistryKey = Registry.CurrentUser.CreateSubKey(TrialKey)
+        oKey.SetValue(TrialValue, p_dDay.ToString("yyyy-MM-dd"))
+        oKey.Close()
+    End Sub
+
+    ' The main window as Main builds it when started with no switches, then shown.
+    Protected Shared Function StartMainWindow() As frmMain
+        Dim oMain As New frmMain
+        Assert.IsFalse(oMain.IsSilentMode())
+        oMain.Show()
+        Return oMain
+    End Function
+
+    ' The message boxes that open from now on are answered in turn with these buttons' texts,
+    ' and any further one with its first button.
+    Protected Sub Answer(ByVal ParamArray p_sButtons() As String)
+        For Each sButton As String In p_sButtons
+            mAnswers.Enqueue(sButton)
+        Next
+    End Sub
+
+    Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mTimer.Tick
+        For Each oForm As Form In Application.OpenForms
+            If oForm.GetType().Name = "MessageBoxForm" AndAlso oForm.Visible Then
+                Messages.Add(CStr(oForm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(oForm)))
+                Dim sButton As String = IIf(mAnswers.Count > 0, mAnswers.Dequeue(), "")
+                Dim oChoice As Button = Nothing
+                For Each oControl As Control In oForm.Controls
+                    If TypeOf oControl Is Button AndAlso (oChoice Is Nothing OrElse oControl.Text = sButton) Then
+                        oChoice = oControl
+                    End If
+                Next
+                oChoice.PerformClick()
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ' A drop of these files on the form, as its DragDrop event gets it.
+    Protected Shared Sub Drop(ByVal p_oMain As frmMain, ByVal ParamArray p_sFiles() As String)
+        Dim oData As New DataObject(DataFormats.FileDrop, p_sFiles)
+        GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p_oMain, _
+            New Object() {New DragEventArgs(oData, 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
+    End Sub
+
+    Protected Function Log() As Xml.XmlDocument
+        Dim oLog As New Xml.XmlDocument
+        oLog.Load(Path.Combine(Work, "FileReplacer.xml"))
+        Return oLog
+    End Function
+
+    Protected Function MakeFile(ByVal p_sRelative As String, ByVal p_sContent As String) As String
+        Dim sPath As String = Path.Combine(Work, p_sRelative)
+        Directory.CreateDirectory(Path.GetDirectoryName(sPath))
+        File.WriteAllText(sPath, p_sContent)
+        Return sPath
+    End Function
+
+End Class
