@@ -111,11 +111,13 @@ Public Class frmMain
 
                     ' marFiles holds bare upper-case names here (see Search), so the match is by
                     ' name only, ignoring case and folder.
-                    If marFiles.Item(j).ToString.ToUpper = oFileInfo.GetValue(i).ToString.ToUpper Then
+                    If marFiles.Item(j).ToString.ToUpper = oFileInfo(i).Name.ToUpper Then
 
-                        Dim sFoundFile As String = p_sFolder & "\" & marFiles.Item(j).ToString
-                        ' Collapses the doubled separator made when the folder is a drive root.
-                        ' For example "C:\" & "\" & "A.TXT" becomes C:\A.TXT.
+                        ' Path.Combine puts the folder's own separator between, and none after a
+                        ' drive root: "C:\" and "A.TXT" give C:\A.TXT. Under Mono the top folder's
+                        ' files then have a path that MONO_IOMAP need not map, even when relative.
+                        ' The Replace collapses a doubled separator in the folder as typed.
+                        Dim sFoundFile As String = Path.Combine(p_sFolder, oFileInfo(i).Name)
                         sFoundFile = sFoundFile.Replace("\\", "\")
 
                         chklFoundFiles.Items.Add(sFoundFile)
@@ -156,12 +158,12 @@ Public Class frmMain
 
     ' Returns the file name only
     Private Function ReturnFilename(ByVal p_sFile As String) As String
-        ' Takes the text after the last backslash, trimmed and upper-cased. For example
-        ' "c:\Dir\Abc.txt " gives "ABC.TXT". With no backslash LastIndexOf is -1 and the whole
+        ' Takes the text after the last backslash or slash, trimmed and upper-cased. For example
+        ' "c:\Dir\Abc.txt " gives "ABC.TXT". With neither LastIndexOfAny is -1 and the whole
         ' string is used.
         Return p_sFile.Substring( _
-                    p_sFile.LastIndexOf("\"c) + 1, _
-                    p_sFile.Length - p_sFile.LastIndexOf("\"c) - 1 _
+                    p_sFile.LastIndexOfAny("\/".ToCharArray) + 1, _
+                    p_sFile.Length - p_sFile.LastIndexOfAny("\/".ToCharArray) - 1 _
               ).Trim.ToUpper
     End Function
 
@@ -483,12 +485,14 @@ Public Class frmMain
                 Return True
             End If
 
-            ' The appended END marks the end of the last switch's argument, so every switch has a
-            ' following marker. With the command line X /F C:\A /R C:\B.TXT this gives "X /F C:\A
-            ' /R C:\B.TXTEND". /F sits at 2 and /R at 10, so the folder is the text from 4 up to
-            ' 10, trimmed to C:\A. The /R list runs from 12 up to where END begins at 21, giving
-            ' C:\B.TXT. Everything is upper-cased, so parsed paths come out in capitals.
-            CommandEnd = Environment.CommandLine.ToUpper() & "END"
+            ' Only the text after the program's own path is searched, and the appended END marks
+            ' the end of the last switch's argument, so every switch has a following marker. With
+            ' the command line X /F C:\A /R C:\B.TXT this gives " /F C:\A /R C:\B.TXTEND". /F sits
+            ' at 1 and /R at 9, so the folder is the text from 3 up to 9, trimmed to C:\A. The /R
+            ' list runs from 11 up to where END begins at 20, giving C:\B.TXT. Everything is
+            ' upper-cased, so parsed paths come out in capitals.
+            CommandEnd = Environment.CommandLine.Substring(Environment.CommandLine.IndexOf(ArrAllArguments(0)) _
+                + ArrAllArguments(0).Length).ToUpper() & "END"
             Location1 = CommandEnd.IndexOf("/R")
             LocationError1 = CommandEnd.IndexOf("/F")
             LocationList = CommandEnd.IndexOf("/S")

@@ -93,7 +93,7 @@ Public MustInherit Class TestSupport
         For Each oForm As Form In Application.OpenForms
             If oForm.GetType().Name = "MessageBoxForm" AndAlso oForm.Visible Then
                 Messages.Add(CStr(oForm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(oForm)))
-                Dim sButton As String = IIf(mAnswers.Count > 0, mAnswers.Dequeue(), "")
+                Dim sButton As String = If(mAnswers.Count > 0, mAnswers.Dequeue(), "")
                 Dim oChoice As Button = Nothing
                 For Each oControl As Control In oForm.Controls
                     If TypeOf oControl Is Button AndAlso (oChoice Is Nothing OrElse oControl.Text = sButton) Then
