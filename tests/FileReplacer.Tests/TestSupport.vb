@@ -81,25 +81,24 @@ Public MustInherit Class TestSupport
         Return oMain
     End Function
 
-    ' The message boxes that open from now on are answered in turn with these buttons' texts,
-    ' and any further one with its first button.
+    ' The dialogs that open from now on are answered in turn with these buttons' texts, and any
+    ' further one with its first button.
     Protected Sub Answer(ByVal ParamArray p_sButtons() As String)
         For Each sButton As String In p_sButtons
             mAnswers.Enqueue(sButton)
         Next
     End Sub
 
+    ' Answers the message boxes and the folder dialog: Windows Forms' own modal forms.
     Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mTimer.Tick
         For Each oForm As Form In Application.OpenForms
-            If oForm.GetType().Name = "MessageBoxForm" AndAlso oForm.Visible Then
-                Messages.Add(CStr(oForm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(oForm)))
+            If oForm.Modal AndAlso oForm.Visible AndAlso oForm.GetType().Assembly Is GetType(Form).Assembly Then
+                Dim oText As FieldInfo = oForm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                If oText IsNot Nothing Then Messages.Add(CStr(oText.GetValue(oForm)))
                 Dim sButton As String = If(mAnswers.Count > 0, mAnswers.Dequeue(), "")
-                Dim oChoice As Button = Nothing
-                For Each oControl As Control In oForm.Controls
-                    If TypeOf oControl Is Button AndAlso (oChoice Is Nothing OrElse oControl.Text = sButton) Then
-                        oChoice = oControl
-                    End If
-                Next
+                Dim oButtons As Button() = oForm.Controls.OfType(Of Button)().ToArray()
+                Dim oChoice As Button = oButtons.FirstOrDefault(Function(b) b.Text = sButton)
+                If oChoice Is Nothing Then oChoice = oButtons(0)
                 oChoice.PerformClick()
                 Exit For
             End If
