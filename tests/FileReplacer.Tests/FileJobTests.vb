@@ -23,7 +23,7 @@ Public Class FileJobTests
     End Sub
 
     Private Function Found() As String()
-        Return mMain.chklFoundFiles.Items.Cast(Of String)().ToArray()
+        Return Texts(mMain.chklFoundFiles.Items)
     End Function
 
     Private Function Other(ByVal p_sFound As String) As String

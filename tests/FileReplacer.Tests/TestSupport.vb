@@ -13,13 +13,15 @@ Public MustInherit Class TestSupport
     Protected Messages As List(Of String)
     Private mAnswers As Queue(Of String)
     Private WithEvents mTimer As Timer
+    Private Shared ReadOnly mKeys As New Dictionary(Of RegistryKey, String) From { _
+        {Registry.LocalMachine, SettingsKey}, {Registry.CurrentUser, TrialKey}}
     Private mSaved As New Dictionary(Of RegistryKey, Dictionary(Of String, Object))
     Private mPreviousDirectory As String
 
     <SetUp()> _
     Public Sub SetUpWork()
-        For Each oRoot As RegistryKey In New RegistryKey() {Registry.LocalMachine, Registry.CurrentUser}
-            mSaved(oRoot) = ReadValues(oRoot, IIf(oRoot Is Registry.LocalMachine, SettingsKey, TrialKey))
+        For Each oKey As KeyValuePair(Of RegistryKey, String) In mKeys
+            mSaved(oKey.Key) = ReadValues(oKey.Key, oKey.Value)
         Next
         Registry.LocalMachine.DeleteSubKeyTree(SettingsKey, False)
         SetTrialStart(DateTime.Today)
@@ -41,7 +43,7 @@ Public MustInherit Class TestSupport
             oForm.Dispose()
         Next
         For Each oRoot As RegistryKey In mSaved.Keys
-            Dim sKey As String = IIf(oRoot Is Registry.LocalMachine, SettingsKey, TrialKey)
+            Dim sKey As String = mKeys(oRoot)
             oRoot.DeleteSubKeyTree(sKey, False)
             If mSaved(oRoot) IsNot Nothing Then
                 Dim oKey As RegistryKey = oRoot.CreateSubKey(sKey)
@@ -111,6 +113,11 @@ Public MustInherit Class TestSupport
         GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p_oMain, _
             New Object() {New DragEventArgs(oData, 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
     End Sub
+
+    ' The texts of a list box's items or checked items.
+    Protected Shared Function Texts(ByVal p_oItems As IEnumerable) As String()
+        Return p_oItems.Cast(Of String)().ToArray()
+    End Function
 
     Protected Function Log() As Xml.XmlDocument
         Dim oLog As New Xml.XmlDocument

@@ -2,10 +2,6 @@
 Public Class WindowTests
     Inherits TestSupport
 
-    Private Function Added(ByVal p_oMain As frmMain) As String()
-        Return p_oMain.chklDroppedFiles.Items.Cast(Of String)().ToArray()
-    End Function
-
     ' Logs saves the log before showing it, so it shows what the drop did.
     <Test()> _
     Public Sub DropAddsFilesCheckedRefusesASecondOfTheSameNameAndLogsShowsThem()
@@ -15,7 +11,7 @@ Public Class WindowTests
         Drop(oMain, sFiles)
         Drop(oMain, MakeFile("B/one.txt", "other"))
 
-        Assert.AreEqual(sFiles, Added(oMain))
+        Assert.AreEqual(sFiles, Texts(oMain.chklDroppedFiles.Items))
         Assert.AreEqual(2, oMain.chklDroppedFiles.CheckedItems.Count)
         Assert.AreEqual(New String() {"'ONE.TXT' already exists.  Can only drop one file with the same name."}, Messages)
 
@@ -47,7 +43,7 @@ Public Class WindowTests
         Assert.AreEqual(2, oMain.chklFoundFiles.Items.Count)
 
         oMain.btnClearChecked.PerformClick()
-        Assert.AreEqual(New String() {sKept}, Added(oMain))
+        Assert.AreEqual(New String() {sKept}, Texts(oMain.chklDroppedFiles.Items))
         Assert.AreEqual(0, oMain.chklDroppedFiles.CheckedItems.Count)
         Assert.AreEqual(0, oMain.chklFoundFiles.Items.Count)
 
@@ -94,8 +90,8 @@ Public Class WindowTests
 
         Assert.AreEqual(Work, oAgain.txtFolder.Text)
         Assert.IsFalse(oAgain.chkFolder.Checked)
-        Assert.AreEqual(sFiles, Added(oAgain))
-        Assert.AreEqual(New String() {sFiles(1)}, oAgain.chklDroppedFiles.CheckedItems.Cast(Of String)().ToArray())
+        Assert.AreEqual(sFiles, Texts(oAgain.chklDroppedFiles.Items))
+        Assert.AreEqual(New String() {sFiles(1)}, Texts(oAgain.chklDroppedFiles.CheckedItems))
     End Sub
 
     <Test()> _
