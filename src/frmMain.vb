@@ -513,9 +513,10 @@ Public Class frmMain
                 arDemoFlag.Add(CommandEnd.IndexOf("/D"), "/D")
             End If
 
-            ' The END key is the last index of the string, so END always sorts after every switch
-            ' and GetByIndex(index + 1) always has a next entry.
-            arDemoFlag.Add((CommandEnd.Length - 1), "END")
+            ' The END key is where END begins, after every switch, so END always sorts last and
+            ' GetKey(index + 1) always gives where the next switch or END begins, even when a
+            ' path holds the letters END.
+            arDemoFlag.Add((CommandEnd.Length - 3), "END")
 
             'Get index for each commands
             StartIndex = arDemoFlag.IndexOfValue("/R")
@@ -533,7 +534,7 @@ Public Class frmMain
             'Initial folder for the search
             If LocationError1 > -1 Then
                 StartingPoint = LocationError1 + 2
-                Ending = CommandEnd.IndexOf(arDemoFlag.GetByIndex(ErrorIndex + 1))
+                Ending = arDemoFlag.GetKey(ErrorIndex + 1)
                 txtFolder.Text = CommandEnd.Substring(StartingPoint, _
                     Ending - StartingPoint).Trim
                 ' Quotes around the folder are removed. In the /R and /D lists they become spaces,
@@ -547,7 +548,7 @@ Public Class frmMain
             'Get the file names.  Split them by comma
             If Location1 > -1 Then
                 ErrorStartingPoint = Location1 + 2
-                ErrorEnding = CommandEnd.IndexOf(arDemoFlag.GetByIndex(StartIndex + 1))
+                ErrorEnding = arDemoFlag.GetKey(StartIndex + 1)
                 sError = CommandEnd.Substring( _
                 ErrorStartingPoint, ErrorEnding - ErrorStartingPoint)
                 sError = sError.Trim
@@ -563,7 +564,7 @@ Public Class frmMain
             'Whether delete operation is desired
             If LocationDelete > -1 Then
                 DeleteStartingPoint = LocationDelete + 2
-                DeleteEnding = CommandEnd.IndexOf(arDemoFlag.GetByIndex(DeleteIndex + 1))
+                DeleteEnding = arDemoFlag.GetKey(DeleteIndex + 1)
                 Dim sDelete As String = CommandEnd.Substring( _
                     DeleteStartingPoint, DeleteEnding - DeleteStartingPoint)
                 sDelete = sDelete.Trim

@@ -26,6 +26,12 @@ Public Class CommandLineTests
         Assert.AreEqual(2, oLog.SelectNodes("/FileReplacer/FilesReplaced/FileReplaced").Count)
         ' Beside the log and NOTE.TXT no file was made.
         Assert.AreEqual(2, Directory.GetFiles(Work).Length)
+
+        ' The letters END in a name before the last argument's end cut no argument short.
+        Dim sSendFile As String = MakeFile("TREE/SEND.TXT", "old")
+        MakeFile("SEND.TXT", "new")
+        Run("/R SEND.TXT /F TREE")
+        Assert.AreEqual("new", File.ReadAllText(sSendFile))
     End Sub
 
     <Test()> _
