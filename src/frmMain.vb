@@ -248,11 +248,11 @@ Public Class frmMain
 
     Private Sub SaveStuffToRegistry()
         'Register key root
-        Dim oParentKey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Bravivex\FileReplacer", True)
+        Dim oParentKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Bravivex\FileReplacer", True)
 
         ' Whether regkey exist
         If oParentKey Is Nothing Then
-            oParentKey = Registry.LocalMachine.CreateSubKey("Software\Bravivex\FileReplacer")
+            oParentKey = Registry.CurrentUser.CreateSubKey("Software\Bravivex\FileReplacer")
         End If
 
         oParentKey.SetValue("Folder", txtFolder.Text)
@@ -607,7 +607,7 @@ Public Class frmMain
     Private Sub LoadRegistryStuff()
 
         'Register key root
-        Dim oParentKey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Bravivex\FileReplacer", True)
+        Dim oParentKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Bravivex\FileReplacer", False)
 
         ' Whether regkey exist
         If oParentKey Is Nothing Then

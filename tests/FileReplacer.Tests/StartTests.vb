@@ -24,7 +24,7 @@ Public Class StartTests
 
         oMain.btnClose.PerformClick()
 
-        Dim oSettings As Dictionary(Of String, Object) = ReadValues(Registry.LocalMachine, SettingsKey)
+        Dim oSettings As Dictionary(Of String, Object) = ReadValues(Registry.CurrentUser, SettingsKey)
         Assert.AreEqual(Work, oSettings("Folder"))
         Assert.AreEqual("False", oSettings("SubFolder").ToString())
         Assert.AreEqual(2, CInt(oSettings("AddedFileCount")))

@@ -13,17 +13,19 @@ Public MustInherit Class TestSupport
     Protected Messages As List(Of String)
     Private mAnswers As Queue(Of String)
     Private WithEvents mTimer As Timer
-    Private Shared ReadOnly mKeys As New Dictionary(Of RegistryKey, String) From { _
-        {Registry.LocalMachine, SettingsKey}, {Registry.CurrentUser, TrialKey}}
-    Private mSaved As New Dictionary(Of RegistryKey, Dictionary(Of String, Object))
+    Private Shared ReadOnly mKeys() As KeyValuePair(Of RegistryKey, String) = { _
+        New KeyValuePair(Of RegistryKey, String)(Registry.LocalMachine, SettingsKey), _
+        New KeyValuePair(Of RegistryKey, String)(Registry.CurrentUser, SettingsKey), _
+        New KeyValuePair(Of RegistryKey, String)(Registry.CurrentUser, TrialKey)}
+    Private mSaved As New Dictionary(Of KeyValuePair(Of RegistryKey, String), Dictionary(Of String, Object))
     Private mPreviousDirectory As String
 
     <SetUp()> _
     Public Sub SetUpWork()
         For Each oKey As KeyValuePair(Of RegistryKey, String) In mKeys
-            mSaved(oKey.Key) = ReadValues(oKey.Key, oKey.Value)
+            mSaved(oKey) = ReadValues(oKey.Key, oKey.Value)
+            oKey.Key.DeleteSubKeyTree(oKey.Value, False)
         Next
-        Registry.LocalMachine.DeleteSubKeyTree(SettingsKey, False)
         SetTrialStart(DateTime.Today)
         Work = Path.Combine(Path.GetTempPath(), "FileReplacerTest" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Work)
@@ -42,12 +44,11 @@ Public MustInherit Class TestSupport
         For Each oForm As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
             oForm.Dispose()
         Next
-        For Each oRoot As RegistryKey In mSaved.Keys
-            Dim sKey As String = mKeys(oRoot)
-            oRoot.DeleteSubKeyTree(sKey, False)
-            If mSaved(oRoot) IsNot Nothing Then
-                Dim oKey As RegistryKey = oRoot.CreateSubKey(sKey)
-                For Each oValue As KeyValuePair(Of String, Object) In mSaved(oRoot)
+        For Each oSaved As KeyValuePair(Of RegistryKey, String) In mSaved.Keys
+            oSaved.Key.DeleteSubKeyTree(oSaved.Value, False)
+            If mSaved(oSaved) IsNot Nothing Then
+                Dim oKey As RegistryKey = oSaved.Key.CreateSubKey(oSaved.Value)
+                For Each oValue As KeyValuePair(Of String, Object) In mSaved(oSaved)
                     oKey.SetValue(oValue.Key, oValue.Value)
                 Next
                 oKey.Close()
