@@ -116,9 +116,10 @@ Public Class frmMain
                         ' Path.Combine puts the folder's own separator between, and none after a
                         ' drive root: "C:\" and "A.TXT" give C:\A.TXT. Under Mono the top folder's
                         ' files then have a path that MONO_IOMAP need not map, even when relative.
-                        ' The Replace collapses a doubled separator in the folder as typed.
+                        ' The Replace collapses a doubled separator in the folder as typed; the
+                        ' first character is kept out of it, so a share's leading \\ stays.
                         Dim sFoundFile As String = Path.Combine(p_sFolder, oFileInfo(i).Name)
-                        sFoundFile = sFoundFile.Replace("\\", "\")
+                        sFoundFile = sFoundFile.Substring(0, 1) & sFoundFile.Substring(1).Replace("\\", "\")
 
                         chklFoundFiles.Items.Add(sFoundFile)
                         chklFoundFiles.SetItemChecked(chklFoundFiles.Items.Count - 1, True)
@@ -690,6 +691,13 @@ Public Class frmMain
 
         System.Diagnostics.Process.Start("notepad.exe", msXMLFileName)
         mXmlDoc.Load(msXMLFileName)
+        ' The reloaded tree holds new copies of the five sections. The fields are pointed at them,
+        ' so later saves move these instead of adding the old ones beside them.
+        mXFilesDropped = mXmlDoc.DocumentElement.Item("FilesAdded")
+        mXFilesReplaced = mXmlDoc.DocumentElement.Item("FilesReplaced")
+        mXFilesFound = mXmlDoc.DocumentElement.Item("FilesFound")
+        mXFilesDeleted = mXmlDoc.DocumentElement.Item("FilesDeleted")
+        mXFilesErrors = mXmlDoc.DocumentElement.Item("Errors")
     End Sub
 
     Private Sub Disable()
