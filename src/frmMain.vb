@@ -444,23 +444,23 @@ Public Class frmMain
 
     Public Function IsSilentMode() As Boolean
         Dim ArrAllArguments() As String
-        Dim Location1 As Integer
-        Dim LocationError1 As Integer
-        Dim LocationList As Integer
+        Dim LocationReplace As Integer
+        Dim LocationFolder As Integer
+        Dim LocationSubFolder As Integer
         Dim LocationDelete As Integer
-        Dim StartingPoint As Integer
-        Dim Ending As Integer
-        Dim ErrorStartingPoint As Integer
-        Dim ErrorEnding As Integer
+        Dim FolderStartingPoint As Integer
+        Dim FolderEnding As Integer
+        Dim ReplaceStartingPoint As Integer
+        Dim ReplaceEnding As Integer
         Dim DeleteStartingPoint As Integer
         Dim DeleteEnding As Integer
         Dim CommandEnd As String
 
-        Dim ErrorIndex As Integer
-        Dim StartIndex As Integer
+        Dim FolderIndex As Integer
+        Dim ReplaceIndex As Integer
         Dim DeleteIndex As Integer
-        Dim arDemoFlag As SortedList
-        Dim sError As String
+        Dim arSwitches As SortedList
+        Dim sReplace As String
 
         'Write log in xml file
         CreateXMLFile()
@@ -494,38 +494,38 @@ Public Class frmMain
             ' upper-cased, so parsed paths come out in capitals.
             CommandEnd = Environment.CommandLine.Substring(Environment.CommandLine.IndexOf(ArrAllArguments(0)) _
                 + ArrAllArguments(0).Length).ToUpper() & "END"
-            Location1 = CommandEnd.IndexOf("/R")
-            LocationError1 = CommandEnd.IndexOf("/F")
-            LocationList = CommandEnd.IndexOf("/S")
+            LocationReplace = CommandEnd.IndexOf("/R")
+            LocationFolder = CommandEnd.IndexOf("/F")
+            LocationSubFolder = CommandEnd.IndexOf("/S")
             LocationDelete = CommandEnd.IndexOf("/D")
 
             'Sorting all the commands by their index.  So that error processing can be done easily
-            arDemoFlag = New SortedList
-            If Location1 > -1 Then
-                arDemoFlag.Add(CommandEnd.IndexOf("/R"), "/R") 'Replace,
+            arSwitches = New SortedList
+            If LocationReplace > -1 Then
+                arSwitches.Add(CommandEnd.IndexOf("/R"), "/R") 'Replace,
             End If
-            If LocationError1 > -1 Then
-                arDemoFlag.Add(CommandEnd.IndexOf("/F"), "/F")  'Folder
+            If LocationFolder > -1 Then
+                arSwitches.Add(CommandEnd.IndexOf("/F"), "/F")  'Folder
             End If
-            If LocationList > -1 Then
-                arDemoFlag.Add(CommandEnd.IndexOf("/S"), "/S") 'SubFolder
+            If LocationSubFolder > -1 Then
+                arSwitches.Add(CommandEnd.IndexOf("/S"), "/S") 'SubFolder
             End If
             If LocationDelete > -1 Then    'Delete
-                arDemoFlag.Add(CommandEnd.IndexOf("/D"), "/D")
+                arSwitches.Add(CommandEnd.IndexOf("/D"), "/D")
             End If
 
             ' The END key is where END begins, after every switch, so END always sorts last and
             ' GetKey(index + 1) always gives where the next switch or END begins, even when a
             ' path holds the letters END.
-            arDemoFlag.Add((CommandEnd.Length - 3), "END")
+            arSwitches.Add((CommandEnd.Length - 3), "END")
 
             'Get index for each commands
-            StartIndex = arDemoFlag.IndexOfValue("/R")
-            ErrorIndex = arDemoFlag.IndexOfValue("/F")
-            DeleteIndex = arDemoFlag.IndexOfValue("/D")
+            ReplaceIndex = arSwitches.IndexOfValue("/R")
+            FolderIndex = arSwitches.IndexOfValue("/F")
+            DeleteIndex = arSwitches.IndexOfValue("/D")
 
             'Whether sub folder is turned on
-            If LocationList > -1 Then
+            If LocationSubFolder > -1 Then
                 ' /S anywhere on the command line turns on recursion.
                 chkFolder.Checked = True
             Else
@@ -533,11 +533,11 @@ Public Class frmMain
             End If
 
             'Initial folder for the search
-            If LocationError1 > -1 Then
-                StartingPoint = LocationError1 + 2
-                Ending = arDemoFlag.GetKey(ErrorIndex + 1)
-                txtFolder.Text = CommandEnd.Substring(StartingPoint, _
-                    Ending - StartingPoint).Trim
+            If LocationFolder > -1 Then
+                FolderStartingPoint = LocationFolder + 2
+                FolderEnding = arSwitches.GetKey(FolderIndex + 1)
+                txtFolder.Text = CommandEnd.Substring(FolderStartingPoint, _
+                    FolderEnding - FolderStartingPoint).Trim
                 ' Quotes around the folder are removed. In the /R and /D lists they become spaces,
                 ' which the later trims absorb.
                 txtFolder.Text = txtFolder.Text.Replace(Chr(34), "")
@@ -547,14 +547,14 @@ Public Class frmMain
             End If
 
             'Get the file names.  Split them by comma
-            If Location1 > -1 Then
-                ErrorStartingPoint = Location1 + 2
-                ErrorEnding = arDemoFlag.GetKey(StartIndex + 1)
-                sError = CommandEnd.Substring( _
-                ErrorStartingPoint, ErrorEnding - ErrorStartingPoint)
-                sError = sError.Trim
-                sError = sError.Replace(Chr(34), " ")
-                Dim arrFiles() As String = sError.Split(","c)
+            If LocationReplace > -1 Then
+                ReplaceStartingPoint = LocationReplace + 2
+                ReplaceEnding = arSwitches.GetKey(ReplaceIndex + 1)
+                sReplace = CommandEnd.Substring( _
+                ReplaceStartingPoint, ReplaceEnding - ReplaceStartingPoint)
+                sReplace = sReplace.Trim
+                sReplace = sReplace.Replace(Chr(34), " ")
+                Dim arrFiles() As String = sReplace.Split(","c)
 
                 chklDroppedFiles.Items.Clear()
                 Call AddFilesToDroppedFiles(arrFiles)
@@ -565,7 +565,7 @@ Public Class frmMain
             'Whether delete operation is desired
             If LocationDelete > -1 Then
                 DeleteStartingPoint = LocationDelete + 2
-                DeleteEnding = arDemoFlag.GetKey(DeleteIndex + 1)
+                DeleteEnding = arSwitches.GetKey(DeleteIndex + 1)
                 Dim sDelete As String = CommandEnd.Substring( _
                     DeleteStartingPoint, DeleteEnding - DeleteStartingPoint)
                 sDelete = sDelete.Trim
