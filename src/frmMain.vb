@@ -759,8 +759,8 @@ Public Class frmMain
         Dim k As Integer
 
         Dim oCurrentNode As XmlNode
-        Dim oCurrentNode2 As XmlNode
-        Dim oCurrentNode3 As XmlNode
+        Dim oFromNode As XmlNode
+        Dim oToNode As XmlNode
 
         Disable()
 
@@ -791,13 +791,13 @@ Public Class frmMain
                             System.IO.File.Copy(chklDroppedFiles.Items.Item(i), marFiles.Item(j), True)
 
                             oCurrentNode = mXmlDoc.CreateNode(XmlNodeType.Element, "FileReplaced", "")
-                            oCurrentNode2 = mXmlDoc.CreateNode(XmlNodeType.Element, "From", "")
-                            oCurrentNode2.InnerText = chklDroppedFiles.Items.Item(i)
-                            oCurrentNode.AppendChild(oCurrentNode2)
+                            oFromNode = mXmlDoc.CreateNode(XmlNodeType.Element, "From", "")
+                            oFromNode.InnerText = chklDroppedFiles.Items.Item(i)
+                            oCurrentNode.AppendChild(oFromNode)
 
-                            oCurrentNode3 = mXmlDoc.CreateNode(XmlNodeType.Element, "To", "")
-                            oCurrentNode3.InnerText = marFiles.Item(j)
-                            oCurrentNode.AppendChild(oCurrentNode3)
+                            oToNode = mXmlDoc.CreateNode(XmlNodeType.Element, "To", "")
+                            oToNode.InnerText = marFiles.Item(j)
+                            oCurrentNode.AppendChild(oToNode)
 
                             mXFilesReplaced.AppendChild(oCurrentNode)
 
