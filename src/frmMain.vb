@@ -133,7 +133,7 @@ Public Class frmMain
             ' With the ProgressBar defaults of Step 10 and Maximum 100 the bar fills every ten
             ' folders and is reset. It shows activity, not a fraction done.
             Progress.PerformStep()
-            If Progress.Value >= 100 Then
+            If Progress.Value >= Progress.Maximum Then
                 Progress.Value = 0
             End If
             Application.DoEvents()
@@ -356,8 +356,7 @@ Public Class frmMain
         FindFile(txtFolder.Text)
         Enable()
 
-        Dim sMsg As String = String.Empty
-        sMsg = String.Format("Found {0} files.", chklFoundFiles.Items.Count)
+        Dim sMsg As String = String.Format("Found {0} files.", chklFoundFiles.Items.Count)
         If mbSilentMode = False Then
             CUtility.ShowMsg(sMsg, MsgBoxStyle.Information)
         End If
@@ -776,7 +775,7 @@ Public Class frmMain
             For j = 0 To marFiles.Count - 1
 
                 Progress.PerformStep()
-                If Progress.Value >= 100 Then
+                If Progress.Value >= Progress.Maximum Then
                     Progress.Value = 0
                 End If
                 Application.DoEvents()
@@ -852,8 +851,7 @@ Public Class frmMain
         Dim iFilesReplaced As Integer = ReplaceFile()
         Enable()
 
-        Dim sMsg As String = String.Empty
-        sMsg = String.Format("Replaced {0} files.", iFilesReplaced)
+        Dim sMsg As String = String.Format("Replaced {0} files.", iFilesReplaced)
         If mbSilentMode = False Then
             CUtility.ShowMsg(sMsg, MsgBoxStyle.Information)
         End If
@@ -884,8 +882,7 @@ Public Class frmMain
         Dim iFilesReplaced As Integer = ReplaceFile()
         Enable()
 
-        Dim sMsg As String = String.Empty
-        sMsg = String.Format("Replaced {0} files.", iFilesReplaced)
+        Dim sMsg As String = String.Format("Replaced {0} files.", iFilesReplaced)
         If mbSilentMode = False Then
             CUtility.ShowMsg(sMsg, MsgBoxStyle.Information)
         End If
@@ -954,7 +951,7 @@ Public Class frmMain
             lblFolder.Text = "Deleting: " & marFiles.Item(i).ToString
 
             Progress.PerformStep()
-            If Progress.Value >= 100 Then
+            If Progress.Value >= Progress.Maximum Then
                 Progress.Value = 0
             End If
 
@@ -1016,8 +1013,7 @@ Public Class frmMain
         Dim iFilesDeleted As Integer = DeleteFiles()
         Enable()
 
-        Dim sMsg As String = String.Empty
-        sMsg = String.Format("Deleted {0} files.", iFilesDeleted)
+        Dim sMsg As String = String.Format("Deleted {0} files.", iFilesDeleted)
         If mbSilentMode = False Then
             CUtility.ShowMsg(sMsg, MsgBoxStyle.Information)
         End If
@@ -1060,8 +1056,7 @@ Public Class frmMain
         Dim iFilesDeleted As Integer = DeleteFiles()
         Enable()
 
-        Dim sMsg As String = String.Empty
-        sMsg = String.Format("Deleted {0} files.", iFilesDeleted)
+        Dim sMsg As String = String.Format("Deleted {0} files.", iFilesDeleted)
         If mbSilentMode = False Then
             CUtility.ShowMsg(sMsg, MsgBoxStyle.Information)
         End If
